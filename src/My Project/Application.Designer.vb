@@ -1,0 +1,22 @@
+Namespace My
+
+    ''' <summary>
+    ''' The start: the compiler's My template supplies Sub Main, which runs this application with
+    ''' frmTransIn as its main form.
+    ''' </summary>
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThrough()> _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThrough()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.TIApp.frmTransIn
+        End Sub
+    End Class
+End Namespace
