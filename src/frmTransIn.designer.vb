@@ -38,6 +38,7 @@ Partial Class frmTransIn
     Me.MenuUtilities = New System.Windows.Forms.MenuItem
     Me.menuUtil_PlotSpecies = New System.Windows.Forms.MenuItem
     Me.menu_Calc_Tree_Hght = New System.Windows.Forms.MenuItem
+    Me.menu_Fuel_Profiles = New System.Windows.Forms.MenuItem
     Me.TabControl = New System.Windows.Forms.TabControl
     Me.tabSetup = New System.Windows.Forms.TabPage
     Me.chkReminders = New System.Windows.Forms.CheckBox
@@ -231,6 +232,7 @@ Partial Class frmTransIn
     '
     Me.MenuUtilities.MenuItems.Add(Me.menuUtil_PlotSpecies)
     Me.MenuUtilities.MenuItems.Add(Me.menu_Calc_Tree_Hght)
+    Me.MenuUtilities.MenuItems.Add(Me.menu_Fuel_Profiles)
     Me.MenuUtilities.Text = "Utilities"
     '
     'menuUtil_PlotSpecies
@@ -240,6 +242,10 @@ Partial Class frmTransIn
     'menu_Calc_Tree_Hght
     '
     Me.menu_Calc_Tree_Hght.Text = "Calc Tree Hght"
+    '
+    'menu_Fuel_Profiles
+    '
+    Me.menu_Fuel_Profiles.Text = "Fuel Profiles"
     '
     'TabControl
     '
@@ -1395,6 +1401,7 @@ Partial Class frmTransIn
   Friend WithEvents HT As System.Windows.Forms.ColumnHeader
   Friend WithEvents cmSiteTree As System.Windows.Forms.MenuItem
   Friend WithEvents menu_Calc_Tree_Hght As System.Windows.Forms.MenuItem
+  Friend WithEvents menu_Fuel_Profiles As System.Windows.Forms.MenuItem
   Friend WithEvents Label1 As System.Windows.Forms.Label
   Friend WithEvents chkPointIncrement As System.Windows.Forms.CheckBox
 

@@ -20,6 +20,7 @@ Public Class frmTransIn
     ' The canopy-position list sits over the grid and stays hidden until the CP header is clicked.
     ' It hides again when a choice is made or it loses focus.
     cboCanopyPos.Visible = False
+    fLoadCanopyPosValues()
     'Version Display
     lblVersion.Text = "10.120711"
   End Sub
@@ -438,5 +439,9 @@ Public Class frmTransIn
   Private Sub menu_Calc_Tree_Hght_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menu_Calc_Tree_Hght.Click
     ' Opens the same height form as a click on the HT column header.
     frmHeightCalc.Show()
+  End Sub
+
+  Private Sub menu_Fuel_Profiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menu_Fuel_Profiles.Click
+    fAddFireProfiles()
   End Sub
 End Class

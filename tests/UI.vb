@@ -71,6 +71,11 @@ Friend Module UI
         Return sPath
     End Function
 
+    ''' <summary>Raises a control's event through its protected On... method, as a user's action would.</summary>
+    Friend Sub Raise(ByVal oCtrl As Control, ByVal sMethod As String, ByVal oArgs As EventArgs)
+        oCtrl.GetType().GetMethod(sMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {oArgs.GetType()}, Nothing).Invoke(oCtrl, New Object() {oArgs})
+    End Sub
+
     Private Function Field(ByVal oFrom As Object, ByVal sName As String) As Object
         Dim t As Type = oFrom.GetType()
         Do
