@@ -3,13 +3,13 @@ Imports System.IO
 
 Public Class frmDirSelect
  ''' <summary>
- ''' Runs every time the form is activated, so the tree is cleared and rebuilt from the root "\" to
- ''' show the current folder layout.
+ ''' Runs every time the form is activated, so the tree is cleared and rebuilt from the user's
+ ''' personal folder to show the current folder layout.
  ''' </summary>
  Private Sub frmDirSelect_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
   If treDirectory.Nodes.Count > 0 Then treDirectory.Nodes.Clear()
-  treDirectory.Nodes.Add("\")
-  PopulateTreeView("\", treDirectory.Nodes(0))
+  treDirectory.Nodes.Add(Environment.GetFolderPath(Environment.SpecialFolder.Personal))
+  PopulateTreeView(treDirectory.Nodes(0).Text, treDirectory.Nodes(0))
  End Sub
 
  ''' <summary>

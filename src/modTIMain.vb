@@ -1142,9 +1142,8 @@ next_iSpecies:
                 If fLoadCSVData(sPlotFile) Then
                     MsgBox("Plot Data Loaded for Editing...", , "TransIn")
                     frmTransIn.txtEditFile.Text = sPlotFile
-                    ' Keeps everything before the last backslash, so D:\plots\P7_RT1.plt gives
-                    ' D:\plots.
-                    gsDataDirectory = Left(sPlotFile, sPlotFile.LastIndexOf("\"))
+                    ' Keeps the file's folder, so /data/plots/P7_RT1.plt gives /data/plots.
+                    gsDataDirectory = IO.Path.GetDirectoryName(sPlotFile)
                     frmTransIn.txtDataPath.Text = gsDataDirectory
                     fStartPlotEditing = True
                 Else

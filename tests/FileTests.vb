@@ -1,0 +1,84 @@
+Public Class FileTests
+
+    Private Shared Function NewFolder(ByVal sParent As String) As String
+        Dim sDir As String = IO.Path.Combine(sParent, IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(sDir)
+        Return sDir
+    End Function
+
+    Private Shared Function PickFolder(ByVal sFolder As String, ByVal oButton As MenuItem) As String
+        Dim frm As TIApp.frmDirSelect = TIApp.My.MyProject.Forms.frmDirSelect
+        Main.cmdSetDataPath.PerformClick()
+        Pump()
+        Dim oNode As TreeNode = frm.treDirectory.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = sFolder)
+        frm.treDirectory.SelectedNode = oNode
+        oButton.PerformClick()
+        Return frm.txtPath.Text
+    End Function
+
+    <Fact>
+    Public Sub DataFolderPickedWithDoneIsUsedAndCancelLeavesIt()
+        Dim sHome As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        Dim sPicked As String = NewFolder(sHome)
+        Dim sOther As String = NewFolder(sHome)
+        UI.Run(
+            Sub()
+                Dim frm As TIApp.frmDirSelect = TIApp.My.MyProject.Forms.frmDirSelect
+                Assert.Equal(sPicked, PickFolder(sPicked, frm.menuDone))
+                Assert.Equal(sPicked, Main.txtDataPath.Text)
+                PickFolder(sOther, frm.menuCancel)
+                Assert.Equal(sPicked, Main.txtDataPath.Text)
+                Main.txtPlotID.Text = "p7"
+                Main.txtGPSTarget.Text = "rt1"
+                Main.cmdSave.PerformClick()
+                Assert.True(IO.File.Exists(IO.Path.Combine(sPicked, "P7_RT1.plt")))
+            End Sub, "OK", "OK")
+    End Sub
+
+    <Fact>
+    Public Sub EditPlotRefillsHeaderRowsGrowthAndComment()
+        Dim sDir As String = NewFolder(IO.Path.GetTempPath())
+        UI.Run(
+            Sub()
+                gsDataDirectory = sDir
+                Main.txtPlotID.Text = "P8"
+                Main.txtGPSTarget.Text = "RT2"
+                Main.txtCrew.Text = "AB"
+                Main.txtComment.Text = "windy"
+                For Each sRow As String() In {New String() {"1", "ABLA", "12", "3", "1", "40"}, New String() {"2", "FWD", "10", "0", "6", ""}}
+                    Main.grdTransect.Items.Add(New ListViewItem(sRow))
+                Next
+                Main.grdTransect.Items(0).Tag = "2,3,40"
+                Main.cmdSave.PerformClick()
+                Main.mnuNewPlot.PerformClick()
+                Assert.Equal("", Main.txtCrew.Text)
+                gsDataDirectory = IO.Path.GetTempPath()
+                Main.mnuEdit.PerformClick()
+                Assert.Equal("P8", Main.txtPlotID.Text)
+                Assert.Equal("AB", Main.txtCrew.Text)
+                Assert.Equal("windy", Main.txtComment.Text)
+                Assert.Equal(2, Main.grdTransect.Items.Count)
+                Assert.Equal({"1", "ABLA", "12", "3", "1", "40"}, Main.grdTransect.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
+                Assert.Equal("2,3,40", Main.grdTransect.Items(0).Tag)
+                Assert.Equal("FWD", Main.grdTransect.Items(1).SubItems(1).Text)
+                Assert.Equal(sDir, gsDataDirectory)
+                Assert.Equal(sDir, Main.txtDataPath.Text)
+            End Sub, "OK", "OK", "Yes", IO.Path.Combine(sDir, "P8_RT2.plt"), "OK")
+        Assert.Contains("Plot Data Loaded for Editing...", Shown.Last())
+    End Sub
+
+    <Fact>
+    Public Sub EditPlotStopsAtStrayLineBetweenSections()
+        Dim sPlot As String = WriteFile("P9_RT1.plt", ":transin", "txtPlotID,P9", ":end", "stray", ":point,LCCode,Size,CDFreq,Layer", "1,ABLA,12,3,1,40", ":end")
+        UI.Run(
+            Sub()
+                Main.mnuEdit.PerformClick()
+                Assert.Equal("P9", Main.txtPlotID.Text)
+                Assert.Equal(0, Main.grdTransect.Items.Count)
+                Assert.Equal("", Main.txtEditFile.Text)
+            End Sub, sPlot, "OK", "OK")
+        Assert.Contains("Error in transect file formatting", Shown(0))
+        Assert.Contains("Plot Data May Not Be Complete", Shown(1))
+    End Sub
+
+End Class
