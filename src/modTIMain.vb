@@ -169,7 +169,7 @@ Module modTIMain
                         frmSpList.Hide()
                     End If
                     ' The load counts as successful only if the tree was built, which needs at
-                    ' least one serial above 0.
+                    ' least one species record.
                     If fLoadSpeciesViewer2() Then
                         gbSpeciesLoaded = True
                         fOK = True
@@ -996,7 +996,7 @@ EndFunction:
     ''' Rebuilds the species tree: a root node, then one child per entry in gsaSpeciesGroup in array
     ''' order, then each species with a description under its group's node. Each species node is
     ''' labelled with its description followed by its code. The function returns False with a
-    ''' message when gsaSpecies has no serial above 0.
+    ''' message when no species record was loaded.
     ''' </summary>
     Public Function fLoadSpeciesViewer2() As Boolean
         Dim sSpecies, iTreeLoc As Integer
@@ -1005,7 +1005,7 @@ EndFunction:
         Dim parentNode As System.Windows.Forms.TreeNode
         Dim childNode As System.Windows.Forms.TreeNode
 
-        If UBound(gsaSpecies, 2) > 0 Then 'Chek if species array has more than 0 records - if 0 then code load failed.
+        If Array.Exists(gsaSpeciesAlpha, Function(sCode) sCode <> "") Then 'Check if any species record was loaded - if none then code load failed.
             'add species to treeview - grouped by controlled forms but only one node for free form from FORMLookupName()
             frmSpList.trvSpecies.BeginUpdate()
             frmSpList.trvSpecies.Nodes.Clear()

@@ -58,7 +58,7 @@ Public Class FileTests
                 Assert.Equal("AB", Main.txtCrew.Text)
                 Assert.Equal("windy", Main.txtComment.Text)
                 Assert.Equal(2, Main.grdTransect.Items.Count)
-                Assert.Equal({"1", "ABLA", "12", "3", "1", "40"}, Main.grdTransect.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
+                Assert.Equal({"1", "ABLA", "12", "3", "1", "40"}, Row(0))
                 Assert.Equal("2,3,40", Main.grdTransect.Items(0).Tag)
                 Assert.Equal("FWD", Main.grdTransect.Items(1).SubItems(1).Text)
                 Assert.Equal(sDir, gsDataDirectory)

@@ -11,6 +11,7 @@ Friend Module UI
     ''' <summary>"caption|text" of each message box met, in order.</summary>
     Friend Shown As New List(Of String)
     Private Unexpected As String
+    Private ReadOnly gsaTransAttribAtStart(,) As String = CType(gsaTransAttrib.Clone(), String(,))
 
     Friend ReadOnly Property Main As TIApp.frmTransIn
         Get
@@ -25,12 +26,15 @@ Friend Module UI
         Shown = New List(Of String)
         Unexpected = Nothing
         gsSettingsFile = ""
+        ReDim gsSettingsArray(4, 1)
+        ReDim gsPointFlagArray(100)
+        gsaTransAttrib = CType(gsaTransAttribAtStart.Clone(), String(,))
         gbSpeciesLoaded = False
         gLastPoint = 0
         Dim worker As New Threading.Thread(
             Sub()
                 Dim tmrAnswer As New Timer With {.Interval = 50}
-                AddHandler tmrAnswer.Tick, AddressOf Answer
+                AddHandler tmrAnswer.Tick, AddressOf AnswerDialog
                 tmrAnswer.Start()
                 Try
                     Main.Show()
@@ -62,6 +66,50 @@ Friend Module UI
         Loop While Now < dtEnd
     End Sub
 
+    ''' <summary>Queues more answers from inside a test body.</summary>
+    Friend Sub Expect(ByVal ParamArray sAnswers As String())
+        For Each sAnswer As String In sAnswers
+            Answers.Enqueue(sAnswer)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A species parameter file with groups Trees, Shrubs and Fuels and one species for each form
+    ''' the rules know: serial in columns 1 to 4, description 6 to 20, code 21 to 26, form 28 to 29.
+    ''' </summary>
+    Friend Function ParamFile(Optional ByVal sFirstLine As String = "1111 TransIn species") As String
+        Dim sLines As New List(Of String) From {sFirstLine, "G    Trees"}
+        For Each sSpecies As String In {"1|Subalpine fir|ABLA|C", "2|Aspen|POTR|H", "G|Shrubs", "3|Huckleberry|VAME|S",
+                                        "4|Bluegrass|POA|G", "G|Fuels", "5|Fine wood|FWD|B", "6|Coarse wood|CWD|B",
+                                        "7|Profile|PRO|B", "8|Rock|ROCK|B", "9|Road|ROAD|U"}
+            Dim s As String() = sSpecies.Split("|"c)
+            If s(0) = "G" Then sLines.Add("G    " & s(1)) Else sLines.Add(String.Format("{0,-4} {1,-15}{2,-6} {3}", s))
+        Next
+        sLines.Add("end")
+        Return WriteFile("species.dat", sLines.ToArray())
+    End Function
+
+    ''' <summary>Loads ParamFile through the Setup tab's Params button.</summary>
+    Friend Sub LoadSpecies()
+        Expect(ParamFile(), "OK")
+        Main.cmdParamFile.PerformClick()
+        Assert.True(gbSpeciesLoaded)
+    End Sub
+
+    ''' <summary>Fills the six entry boxes and presses the row button ("+" or "E").</summary>
+    Friend Sub EnterRow(ByVal ParamArray sValues As String())
+        Dim oBoxes As TextBox() = {Main.txtEntryPNT, Main.txtEntrySP, Main.txtEntryDBH, Main.txtEntryCD, Main.txtEntryCP, Main.txtEntryHght}
+        For i As Integer = 0 To 5
+            oBoxes(i).Text = sValues(i)
+        Next
+        Main.cmdRowEnter.PerformClick()
+    End Sub
+
+    ''' <summary>The texts of one grid row.</summary>
+    Friend Function Row(ByVal iRow As Integer) As String()
+        Return Main.grdTransect.Items(iRow).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
+    End Function
+
     ''' <summary>Writes a data file into a new folder and returns its path.</summary>
     Friend Function WriteFile(ByVal sName As String, ByVal ParamArray sLines As String()) As String
         Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
@@ -85,7 +133,7 @@ Friend Module UI
         Loop
     End Function
 
-    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         For Each oForm As Form In Application.OpenForms
             Select Case oForm.GetType().Name
                 Case "MessageBoxForm"
