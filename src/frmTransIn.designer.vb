@@ -1055,6 +1055,7 @@ Partial Class frmTransIn
     Me.grdTransect.ContextMenu = Me.TransectContextMenu
     Me.grdTransect.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
     Me.grdTransect.FullRowSelect = True
+    Me.grdTransect.MultiSelect = False
     Me.grdTransect.Location = New System.Drawing.Point(3, 22)
     Me.grdTransect.Name = "grdTransect"
     Me.grdTransect.Size = New System.Drawing.Size(230, 117)

@@ -78,8 +78,7 @@ Public Class frmTransIn
 
     iSel = grdTransect.SelectedIndices
 
-    ' Only the first selected index is used, so multi-selection behaves like a single click on the
-    ' first row.
+    ' The grid selects one row at a time, and that row is the first selected index.
     If iSel.Count > 0 Then
 
       i = grdTransect.Items(iSel.Item(0))
@@ -247,7 +246,7 @@ Public Class frmTransIn
           'change to edit mode
           cmdRowEnter.Text = "E"
           cmdRowEnter.BackColor = Color.HotPink ' hot pink
-          ' Read back from the selection, which at this point includes the row just inserted.
+          ' Read back from the selection, which at this point is the row just inserted.
           gEditRow = grdTransect.SelectedIndices.Item(0)
         Else
           MsgBox("Insert Error", , "TransIn Error")

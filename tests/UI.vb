@@ -96,8 +96,9 @@ Friend Module UI
         Assert.True(gbSpeciesLoaded)
     End Sub
 
-    ''' <summary>Fills the six entry boxes and presses the row button ("+" or "E").</summary>
+    ''' <summary>Fills the six entry boxes on the Trnsct tab and presses the row button ("+" or "E").</summary>
     Friend Sub EnterRow(ByVal ParamArray sValues As String())
+        Main.TabControl.SelectedTab = Main.tabTransect
         Dim oBoxes As TextBox() = {Main.txtEntryPNT, Main.txtEntrySP, Main.txtEntryDBH, Main.txtEntryCD, Main.txtEntryCP, Main.txtEntryHght}
         For i As Integer = 0 To 5
             oBoxes(i).Text = sValues(i)
