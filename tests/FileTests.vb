@@ -81,4 +81,86 @@ Public Class FileTests
         Assert.Contains("Plot Data May Not Be Complete", Shown(1))
     End Sub
 
+    <Fact>
+    Public Sub SaveWritesPlotFileAndBackupAndAsksBeforeOverwrite()
+        Dim sDir As String = NewFolder(IO.Path.GetTempPath())
+        Dim sFile As String = IO.Path.Combine(sDir, "P7_RT1.plt")
+        UI.Run(
+            Sub()
+                gsDataDirectory = sDir
+                Main.txtPlotID.Text = "p7"
+                Main.txtGPSTarget.Text = "rt1"
+                Main.txtComment.Text = "ok"
+                EnterRow("1", "A", "", "", "5", "")
+                Main.cmdSave.PerformClick()
+                Dim sLines As String() = IO.File.ReadAllLines(sFile)
+                Assert.Equal(":transin", sLines(0))
+                Assert.Contains("txtGPSTarget,rt1", sLines)
+                Assert.Equal({":end", ":point,LCCode,Size,CDFreq,Layer", "1,A,,,5,", ":end", ":comment", "ok", ":end"}, sLines.Skip(Array.IndexOf(sLines, ":end")))
+                Assert.NotEmpty(IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "P7_RT1*.plk"))
+                Main.txtComment.Text = "changed"
+                Main.mnuSave.PerformClick()
+                Assert.Contains("ok", IO.File.ReadAllLines(sFile))
+            End Sub, "OK", "OK", "OK", "No", "OK")
+        Assert.Equal("TransIn|Data Saved to Transect File: " & sDir & "\P7_RT1.plt", Shown(1))
+        Assert.Equal({"TransIn Warning|File already exists, overwrite?", "TIApp|error saving Transect Data"}, Shown.Skip(3))
+    End Sub
+
+    <Fact>
+    Public Sub SaveRefusesBlankOrPlotIdPlaceholder()
+        UI.Run(
+            Sub()
+                Main.txtPlotID.Text = " "
+                Main.cmdSave.PerformClick()
+                Main.txtPlotID.Text = "plot_id"
+                Main.cmdSave.PerformClick()
+            End Sub, "OK", "OK", "OK", "OK")
+        Assert.Equal("TransIn|Please enter plot ID before saving", Shown(0))
+        Assert.Equal("TransIn|Please enter plot ID before saving", Shown(2))
+    End Sub
+
+    <Fact>
+    Public Sub SaveChecksHeaderFieldsBySettingsRules()
+        Dim sDir As String = NewFolder(IO.Path.GetTempPath())
+        Dim sSettings As String = WriteFile("settings.dat", ":settings", ":field,txtCrew,text,FALSE,0,0", ":field,txtSlope,number,TRUE,0,90", ":field,txtAzimuth,text,TRUE,0,0")
+        UI.Run(
+            Sub()
+                gsDataDirectory = sDir
+                Main.cmdSettingsFile.PerformClick()
+                Main.txtPlotID.Text = "P2"
+                Main.cmdSave.PerformClick()
+                Main.txtCrew.Text = "AB"
+                Main.txtSlope.Text = "120"
+                Main.cmdSave.PerformClick()
+                Main.txtSlope.Text = "30"
+                Main.txtAzimuth.Text = "1,2"
+                Main.cmdSave.PerformClick()
+                Assert.Empty(IO.Directory.GetFiles(sDir))
+                Main.txtAzimuth.Text = ""
+                Main.cmdSave.PerformClick()
+                Assert.True(IO.File.Exists(IO.Path.Combine(sDir, "P2_.plt")))
+            End Sub, sSettings, "OK", "OK", "OK", "No", "OK", "OK", "OK", "OK")
+        Assert.Equal({"Data Error|Blank value not allowed in txtCrew", "TIApp|Error Saving Transect Data"}, Shown.Skip(1).Take(2))
+        Assert.StartsWith("TransIn Error|txtSlope Error (0-90) 120", Shown(3))
+        Assert.Equal("TransIn Error|Comma in text field is not allowed: 1,2", Shown(5))
+    End Sub
+
+    <Fact>
+    Public Sub NewPlotAfterYesClearsHeaderAndGridButKeepsFilePaths()
+        UI.Run(
+            Sub()
+                Main.txtParamFile.Text = "species.dat"
+                Main.txtCrew.Text = "AB"
+                Main.cboInterval.Text = "15"
+                EnterRow("1", "A", "", "", "5", "")
+                Main.mnuNewPlot.PerformClick()
+                Assert.Equal("AB", Main.txtCrew.Text)
+                Main.mnuNewPlot.PerformClick()
+                Assert.Equal({"", "", ""}, {Main.txtCrew.Text, Main.cboInterval.Text, Main.txtPlotID.Text})
+                Assert.Equal(0, Main.grdTransect.Items.Count)
+                Assert.Equal("species.dat", Main.txtParamFile.Text)
+                Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), Main.txtDataPath.Text)
+            End Sub, "No", "Yes")
+    End Sub
+
 End Class
