@@ -679,7 +679,6 @@ Module modTIMain
                         MsgBox("Crown Diameter Out of Range: " & iMinCD & "-" & iMaxCD, MsgBoxStyle.OkOnly, "TransIn Error")
                     End If
             End Select
-            fValCrownDiameter = True
         Else : MsgBox("Non-number Crown Diameter/Freq: " & sInputValue, MsgBoxStyle.OkOnly, "TransIn Error")
             fValCrownDiameter = False
         End If
@@ -834,7 +833,6 @@ Module modTIMain
                         MsgBox("Height Out of Range: " & iMinHT & "-" & iMaxHT, MsgBoxStyle.OkOnly, "TransIn Error")
                     End If
             End Select
-            fValHeight = True
         Else
             MsgBox("Non-number Height: " & sInputValue, MsgBoxStyle.OkOnly, "TransIn Error")
             fValHeight = False
