@@ -4,6 +4,7 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build -nologo -v q TIApp.Tests.vbproj
-RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+PACKAGES="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')"
+RUNNER="$PACKAGES/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export HOME="$(mktemp -d)" MONO_IOMAP=all
 xvfb-run -a sh -c "openbox >/dev/null 2>&1 & sleep 1; mono '$RUNNER' bin/Debug/net48/TIApp.Tests.dll -parallel none $*"
