@@ -9,7 +9,7 @@ Public Class FileTests
     Private Shared Function PickFolder(ByVal sFolder As String, ByVal oButton As MenuItem) As String
         Dim frm As TIApp.frmDirSelect = TIApp.My.MyProject.Forms.frmDirSelect
         Main.cmdSetDataPath.PerformClick()
-        Pump()
+        Pump(frm)
         Dim oNode As TreeNode = frm.treDirectory.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = sFolder)
         frm.treDirectory.SelectedNode = oNode
         oButton.PerformClick()

@@ -20,8 +20,8 @@ Public Class StartTests
         UI.Run(
             Sub()
                 Main.mnuHelp_About.PerformClick()
-                Pump()
                 Dim frm As TIApp.frmAbout = TIApp.My.MyProject.Forms.frmAbout
+                Pump(frm)
                 Assert.True(frm.Visible)
                 Assert.Contains("TransIn", frm.lblName.Text)
                 Assert.Contains("10.120711", frm.lblVersion.Text)

@@ -111,8 +111,8 @@ Public Class TransectTests
                 EnterRow("1", "A", "", "", "5", "")
                 Main.grdTransect.Items(0).Selected = True
                 Main.cmSiteTree.PerformClick()
-                Pump()
                 Dim frm As TIApp.frmSiteTree = TIApp.My.MyProject.Forms.frmSiteTree
+                Pump(frm)
                 frm.txtGrowth5.Text = "2"
                 frm.txtGrowth10.Text = "3"
                 frm.txtTotalAge.Text = "40"
@@ -138,8 +138,8 @@ Public Class TransectTests
                 Raise(Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(0))
                 Assert.Equal("6", Main.txtEntryPNT.Text)
                 Raise(Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(1))
-                Pump()
                 Dim frm As TIApp.frmPlotSpList = TIApp.My.MyProject.Forms.frmPlotSpList
+                Pump(frm)
                 Assert.Equal({"A", "B"}, frm.lstPlotSpecies.Items.Cast(Of String))
                 frm.lstPlotSpecies.SelectedIndex = 1
                 Assert.Equal({"B", "", "", "", ""}, {Main.txtEntrySP.Text, Main.txtEntryDBH.Text, Main.txtEntryCD.Text, Main.txtEntryCP.Text, Main.txtEntryHght.Text})
@@ -183,7 +183,7 @@ Public Class TransectTests
             Sub()
                 Main.TabControl.SelectedTab = Main.tabTransect
                 Main.Activate()
-                Pump()
+                Pump(Main)
                 Main.txtEntryDBH.Focus()
                 Raise(Main.txtEntryDBH, "OnKeyUp", New KeyEventArgs(Keys.Right))
                 Assert.True(Main.txtEntryCD.Focused)

@@ -38,7 +38,7 @@ Friend Module UI
                 tmrAnswer.Start()
                 Try
                     Main.Show()
-                    Pump()
+                    Pump(Main)
                     body()
                 Catch ex As Exception
                     failure = ex
@@ -57,13 +57,17 @@ Friend Module UI
         Assert.True(UI.Answers.Count = 0, "Dialogs not met: " & String.Join(", ", UI.Answers))
     End Sub
 
-    ''' <summary>Lets the form's queued events run, e.g. Activated after Show.</summary>
-    Friend Sub Pump(Optional ByVal iMilliseconds As Integer = 300)
-        Dim dtEnd As Date = Now.AddMilliseconds(iMilliseconds)
+    ''' <summary>
+    ''' Lets queued events run, e.g. Activated after Show: for 300 ms, and, when a form is given,
+    ''' until that form is the active one (at most 5 s).
+    ''' </summary>
+    Friend Sub Pump(Optional ByVal frmActive As Form = Nothing)
+        Dim dtEnd As Date = Now.AddMilliseconds(300)
+        Dim dtGiveUp As Date = Now.AddSeconds(5)
         Do
             Application.DoEvents()
             Threading.Thread.Sleep(10)
-        Loop While Now < dtEnd
+        Loop While Now < dtEnd OrElse (frmActive IsNot Nothing AndAlso Form.ActiveForm IsNot frmActive AndAlso Now < dtGiveUp)
     End Sub
 
     ''' <summary>Queues more answers from inside a test body.</summary>

@@ -5,8 +5,8 @@ Public Class UtilityTests
         UI.Run(
             Sub()
                 Main.menu_Calc_Tree_Hght.PerformClick()
-                Pump()
                 Dim frm As TIApp.frmHeightCalc = TIApp.My.MyProject.Forms.frmHeightCalc
+                Pump(frm)
                 frm.txtAngleToTop.Text = "50"
                 frm.txtAngleToBase.Text = "-10"
                 frm.txtSlopeAngle.Text = "0"
@@ -27,8 +27,8 @@ Public Class UtilityTests
             Sub()
                 LoadSpecies()
                 Main.menuUtil_PlotSpecies.PerformClick()
-                Pump()
                 Dim frm As TIApp.frmSpList = TIApp.My.MyProject.Forms.frmSpList
+                Pump(frm)
                 Dim oFuels As TreeNode = frm.trvSpecies.Nodes(0).Nodes(2)
                 frm.trvSpecies.SelectedNode = oFuels.Nodes(0)
                 Assert.Equal({"FWD", "1", "5"}, {Main.txtEntrySP.Text, Main.txtEntryDBH.Text, Main.txtEntryCP.Text})
@@ -45,7 +45,7 @@ Public Class UtilityTests
             Sub()
                 Main.TabControl.SelectedTab = Main.tabHeader
                 Main.Activate()
-                Pump()
+                Pump(Main)
                 Main.DateTimePicker1.Focus()
                 Main.DateTimePicker1.Value = New Date(2026, 5, 4)
                 Main.txtCrew.Focus()
