@@ -6,15 +6,6 @@ Namespace My
     ''' </summary>
     Partial Friend Class MyApplication
 
-        <Global.System.Diagnostics.DebuggerStepThrough()> _
-        Public Sub New()
-            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
-            Me.IsSingleInstance = False
-            Me.EnableVisualStyles = True
-            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
-        End Sub
-
-        <Global.System.Diagnostics.DebuggerStepThrough()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.TIApp.frmTransIn
         End Sub
