@@ -143,15 +143,10 @@ Friend Module UI
             Select Case oForm.GetType().Name
                 Case "MessageBoxForm"
                     Shown.Add(oForm.Text & "|" & CStr(Field(oForm, "msgbox_text")))
-                    Dim sButton As String = "OK"
-                    If Answers.Count > 0 AndAlso Not Answers.Peek().Contains("/") Then
-                        sButton = Answers.Dequeue()
-                    Else
-                        Unexpected = Shown.Last()
-                    End If
-                    For Each oCtrl As Control In oForm.Controls
-                        If TypeOf oCtrl Is Button AndAlso oCtrl.Text = sButton Then CType(oCtrl, Button).PerformClick()
-                    Next
+                    Dim sButton As String = Nothing
+                    If Answers.Count > 0 AndAlso Not Answers.Peek().Contains("/") Then sButton = Answers.Dequeue() Else Unexpected = Shown.Last()
+                    Dim oButton As Button = oForm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = sButton)
+                    If oButton Is Nothing Then oForm.Close() Else oButton.PerformClick()
                     Return
                 Case "DialogForm"
                     Dim oDialog As Object = Field(oForm, "owner")
