@@ -1,15 +1,15 @@
 Imports VB = Microsoft.VisualBasic
 Public Class frmPlotSpList
  ''' <summary>
- ''' Rebuilds the species list from the transect grid each time the form is activated. The list is
- ''' cleared only when the grid has rows.
+ ''' Rebuilds the species list from the transect grid each time the form is activated, so an empty
+ ''' grid leaves it empty.
  ''' </summary>
  Private Sub frmPlotSpList_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
   Dim lstData As ListViewItem
   Dim litems As ListView.ListViewItemCollection = frmTransIn.grdTransect.Items
+  lstPlotSpecies.Items.Clear()
   If litems.Count > 0 Then
    Dim sSP As String
-   lstPlotSpecies.Items.Clear()
    ' VB array bounds are upper indexes, so this holds Count + 1 slots. A slot stays Nothing when
    ' its row repeats an earlier species.
    Dim sSPList(litems.Count) As String

@@ -102,8 +102,9 @@ Public Class frmSpList
     Private Sub MenuDone_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles MenuDone.Click
 
-        ' Done applies the current selection only if it has a Tag, but always hides.
-        If trvSpecies.SelectedNode.Tag IsNot Nothing Then
+        ' Done applies the current selection only if there is one and it has a Tag, but always
+        ' hides.
+        If trvSpecies.SelectedNode IsNot Nothing AndAlso trvSpecies.SelectedNode.Tag IsNot Nothing Then
             subSetSpecies()
         End If
         Me.Hide()

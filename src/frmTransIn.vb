@@ -84,11 +84,12 @@ Public Class frmTransIn
       i = grdTransect.Items(iSel.Item(0))
 
       ' A pending edit is committed before the new row's values overwrite the boxes, otherwise the
-      ' edited values would be lost. The caption returns to "+" before validation runs.
+      ' edited values would be lost. The caption returns to "+" once validation passes; while it
+      ' fails, edit mode and the edited values stay.
       If cmdRowEnter.Text = "E" Then 'User wants to exit edit
-        cmdRowEnter.Text = "+"
-        cmdRowEnter.BackColor = Color.PowderBlue
         If fValidateTransect() Then
+          cmdRowEnter.Text = "+"
+          cmdRowEnter.BackColor = Color.PowderBlue
           If fReplaceRow(gEditRow) Then
             gEditRow = -1
           Else
@@ -96,7 +97,7 @@ Public Class frmTransIn
           End If
         End If
       End If
-      fLoadDataEntryBoxes(i)
+      If cmdRowEnter.Text <> "E" Then fLoadDataEntryBoxes(i)
     End If
   End Sub
 
@@ -113,9 +114,9 @@ Public Class frmTransIn
     Dim bValid As Boolean
 
     If cmdRowEnter.Text = "E" Then 'User wants to exit edit
-      cmdRowEnter.Text = "+"
-      cmdRowEnter.BackColor = Color.PowderBlue
       If fValidateTransect() Then
+        cmdRowEnter.Text = "+"
+        cmdRowEnter.BackColor = Color.PowderBlue
         If fReplaceRow(gEditRow) Then 'Attempt to replace it in the listview
           ' gEditRow still holds the edited index at this point. It is cleared only after the row
           ' has been reselected.
@@ -346,8 +347,8 @@ Public Class frmTransIn
     sHelpFileTI = sAppDataTI & "\TransIn_UG.htm"
     Try
       If IO.File.Exists(sHelpFileTI) Then
-        sHelpCmd = Chr(34) & "\Windows\iexplore.exe" & Chr(34) & " " & sHelpFileTI
-        ' Opens the browser through Shell with the quoted browser path and the file as its
+        sHelpCmd = Chr(34) & "\Windows\iexplore.exe" & Chr(34) & " " & Chr(34) & sHelpFileTI & Chr(34)
+        ' Opens the browser through Shell with the quoted browser path and the quoted file as its
         ' argument. A missing file gets a message naming the folder, and any exception gets a
         ' generic message.
         nRetVal = Shell(sHelpCmd, AppWinStyle.NormalFocus)
@@ -375,7 +376,7 @@ Public Class frmTransIn
 
     Try
       If IO.File.Exists(sHelpFileTI) Then
-        sHelpCmd = Chr(34) & "\Windows\iexplore.exe" & Chr(34) & " " & sHelpFileTI
+        sHelpCmd = Chr(34) & "\Windows\iexplore.exe" & Chr(34) & " " & Chr(34) & sHelpFileTI & Chr(34)
         nRetVal = Shell(sHelpCmd, AppWinStyle.NormalFocus)
       Else
         MsgBox("Sorry, help file not found in: " & sAppDataTI, , "TransIn Help")

@@ -29,11 +29,11 @@ Module modTIMain
     Public gLastPoint As Integer
     Public gEditRow As Integer
     ''' <summary>
-    ''' Matches one or more digits, dots or minus signs and nothing else. For example "12" and "-3"
-    ''' match, while "FWD" and an empty string do not. Every numeric check in the module tests
-    ''' against this pattern before converting.
+    ''' Matches a number: an optional minus sign, then digits with at most one dot. For example
+    ''' "12", "-3" and "2.5" match, while "FWD", "-", "1..2" and an empty string do not. Every
+    ''' numeric check in the module tests against this pattern before converting.
     ''' </summary>
-    Public gsRegExNumPattern As String = "^[0-9.-]+$"
+    Public gsRegExNumPattern As String = "^-?([0-9]+\.?[0-9]*|\.[0-9]+)$"
     ''' <summary>
     ''' Settings table with one column per :field record: row 0 is the control name, 1 the type
     ''' (text, number or picklist), 2 the blank-allowed flag, 3 the minimum and 4 the maximum.
@@ -118,7 +118,8 @@ Module modTIMain
                     ReDim gsaSpeciesAlpha(500)
                     ' Records are fixed width. A line starting with end stops the read; a line
                     ' starting with G names the group for the species that follow (name in columns
-                    ' 6 to 20); any other line is a species record.
+                    ' 6 to 20); a line starting with a serial number is a species record, and any
+                    ' other line, such as a blank one, is passed over.
                     Do While Not sr.EndOfStream
                         sTemp = sr.ReadLine
                         If Left(sTemp, 3) = "end" Then
@@ -130,7 +131,7 @@ Module modTIMain
                             ' one empty trailing slot; two G records leave a length of 3.
                             gsaSpeciesGroup(gsaSpeciesGroup.Length - 1) = sGroup
                             ReDim Preserve gsaSpeciesGroup(gsaSpeciesGroup.Length)
-                        Else
+                        ElseIf IsNumeric(Left(sTemp, 4)) Then
                             ' Species record layout: columns 1 to 4 hold the serial number, 6 to
                             ' 20 the description, 21 to 26 the code, and 28 to 29 the value stored
                             ' in row 2 of gsaSpecies, which the validators read as the form
@@ -154,11 +155,11 @@ Module modTIMain
                             gsaSpeciesAlpha(iSerno) = sCode.ToUpper
                         End If
                     Loop
-                    ' With no G records the group array is still a single empty slot. That slot is
-                    ' named Species so the default group used by every species has a matching tree
-                    ' node.
-                    If gsaSpeciesGroup.Length <= 1 Then
-                        gsaSpeciesGroup(0) = "Species" 'fix in case totally ungrouped.
+                    ' The trailing empty slot (the only slot when there are no G records) is named
+                    ' Species, unless a G record already has that name, so the default group used
+                    ' by species read before any G record has a matching tree node.
+                    If Array.IndexOf(gsaSpeciesGroup, "Species") = -1 Then
+                        gsaSpeciesGroup(gsaSpeciesGroup.Length - 1) = "Species" 'fix for ungrouped species.
                     End If
                     sr.Close()
                     ' The species list form is created and hidden once so that its tree view
@@ -384,8 +385,8 @@ Module modTIMain
     ''' <summary>
     ''' After a Yes answer, appends five standard fuel profile rows at the next point after the last
     ''' grid row: FWD with sizes 1, 10 and 100, then CWD and PRO, with layers 6, 6, 6, 7 and 8.
-    ''' These rows have five columns and no height, and the function returns True only when they
-    ''' were added.
+    ''' These rows have six columns with an empty height, like every other row, and the function
+    ''' returns True only when they were added.
     ''' </summary>
     Public Function fAddFireProfiles() As Boolean
         Dim fOK As Boolean = False
@@ -409,30 +410,35 @@ Module modTIMain
             itmTemp.SubItems.Add("1")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
+            itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
             itmTemp = New ListViewItem(iPoint)
             itmTemp.SubItems.Add("FWD")
             itmTemp.SubItems.Add("10")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
+            itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
             itmTemp = New ListViewItem(iPoint)
             itmTemp.SubItems.Add("FWD")
             itmTemp.SubItems.Add("100")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
+            itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
             itmTemp = New ListViewItem(iPoint)
             itmTemp.SubItems.Add("CWD")
             itmTemp.SubItems.Add("")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("7")
+            itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
             itmTemp = New ListViewItem(iPoint)
             itmTemp.SubItems.Add("PRO")
             itmTemp.SubItems.Add("")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("8")
+            itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
             fOK = True
         End If
@@ -561,8 +567,9 @@ Module modTIMain
             iSpecies = CInt(sInputValue)
             If gbSpeciesLoaded Then  'If LC codes are loaded then ensure code is listed
                 ' Unfilled species slots are Nothing, which VB compares as equal to an empty
-                ' string, so a serial with no record is reported as not in the list.
-                If gsaSpecies(1, iSpecies) = "" Then
+                ' string, so a serial with no record, like one outside the array, is reported as
+                ' not in the list.
+                If iSpecies < 0 OrElse iSpecies > UBound(gsaSpecies, 2) OrElse gsaSpecies(1, iSpecies) = "" Then
                     MsgBox("Species Code # Not In List: " & sInputValue, MsgBoxStyle.OkOnly, "TransIn Error")
                 Else : iSpeciesIdx = iSpecies
                 End If
@@ -863,9 +870,7 @@ Module modTIMain
         fValidateNum = False 'initialize value
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sInputValue) Then
-            ' Val reads the leading number and stops at the first character it cannot use, so
-            ' 1.2.3 gives 1.2. Because the absolute value is taken, a minus sign never fails the
-            ' range check.
+            ' Because the absolute value is taken, a minus sign never fails the range check.
             dInputVal = Math.Abs(Val(sInputValue))
             If dInputVal > iMaxValue Or dInputVal < iMinValue Then
                 If MsgBox(sValueName & " Error (" & CStr(iMinValue) & "-" & iMaxValue & ") " & sInputValue & vbCrLf & "Do you want to Accept this Value?", vbYesNo, "TransIn Error") = vbNo Then
@@ -1254,9 +1259,9 @@ next_iSpecies:
                     itmTemp.SubItems.Clear()
                     sRawString = srFile.ReadLine
                     Do While Not (sRawString.ToLower.StartsWith(":end") Or sRawString.ToLower.StartsWith(":"))
-                        ' Empty lines and lines of four commas are skipped rather than loaded as
-                        ' empty rows.
-                        If Trim(sRawString) = ",,,," Or Trim(sRawString) = "" Then
+                        ' Empty lines and lines of four or five commas are skipped rather than
+                        ' loaded as empty rows.
+                        If Trim(sRawString) = ",,,," Or Trim(sRawString) = ",,,,," Or Trim(sRawString) = "" Then
                             'do nothing
                         Else
                             ' Field 0 is the point and fields 1 to 5 are the other five columns,
@@ -1270,10 +1275,10 @@ next_iSpecies:
                             ' Need to add tag information if tag exists
                             Dim sComment As String
                             sComment = (fParseString(sRawString, iArg))
-                            ' When field 6 is not empty, fields 6, 7 and 8 are joined back with
-                            ' commas into Tag, which fSaveCSVData appends to the row again on
-                            ' save.
-                            If sComment <> "" Then
+                            ' When any of fields 6, 7 and 8 is not empty, they are joined back
+                            ' with commas into Tag, which fSaveCSVData appends to the row again
+                            ' on save.
+                            If sComment <> "" Or fParseString(sRawString, iArg + 1) <> "" Or fParseString(sRawString, iArg + 2) <> "" Then
                                 sComment = sComment & "," & fParseString(sRawString, iArg + 1)
                                 sComment = sComment & "," & fParseString(sRawString, iArg + 2)
                                 itmTemp.Tag = sComment
@@ -1312,9 +1317,9 @@ next_iSpecies:
                     Exit Function
                 End If
                 ' The inner loop leaves the line that closed the section in sRawString. An :end
-                ' line is stepped over here, while a colon header is kept for the next pass of the
-                ' outer loop.
-                If sRawString.ToLower.StartsWith(":end") Then sRawString = srFile.ReadLine
+                ' line or a blank line is stepped over here, while a colon header is kept for the
+                ' next pass of the outer loop.
+                If sRawString.ToLower.StartsWith(":end") Or sRawString.Trim = "" Then sRawString = srFile.ReadLine
             Loop
             srFile.Close()
         End Using
@@ -1453,9 +1458,9 @@ next_iSpecies:
                     sTemp = sTemp & itmTemp.SubItems(iArg).Text
                     sPdata(iArg) = itmTemp.SubItems(iArg).Text
                     'check for rows with no data
-                    If Trim(sTemp) = ",,,," Then
-                        ' A line of four commas is a row of five empty columns. The user can go
-                        ' past it or stop, and stopping selects that row.
+                    If Trim(sTemp) = ",,,," Or Trim(sTemp) = ",,,,," Then
+                        ' A line of four or five commas is a row of five or six empty columns.
+                        ' The user can go past it or stop, and stopping selects that row.
                         If MsgBox("Missing Data at:" & vbCrLf & " : " & sPdata(0) & " : " & sPdata(0) _
                             & vbCrLf & "Do You Want to Continue Saving Records?", MsgBoxStyle.YesNo, "Transect Error") = MsgBoxResult.No Then
                             itmTemp.Selected = True

@@ -49,6 +49,7 @@ Public Class FileTests
                     Main.grdTransect.Items.Add(New ListViewItem(sRow))
                 Next
                 Main.grdTransect.Items(0).Tag = "2,3,40"
+                Main.grdTransect.Items(1).Tag = ",3,40"
                 Main.cmdSave.PerformClick()
                 Main.mnuNewPlot.PerformClick()
                 Assert.Equal("", Main.txtCrew.Text)
@@ -61,6 +62,7 @@ Public Class FileTests
                 Assert.Equal({"1", "ABLA", "12", "3", "1", "40"}, Row(0))
                 Assert.Equal("2,3,40", Main.grdTransect.Items(0).Tag)
                 Assert.Equal("FWD", Main.grdTransect.Items(1).SubItems(1).Text)
+                Assert.Equal(",3,40", Main.grdTransect.Items(1).Tag)
                 Assert.Equal(sDir, gsDataDirectory)
                 Assert.Equal(sDir, Main.txtDataPath.Text)
             End Sub, "OK", "OK", "Yes", IO.Path.Combine(sDir, "P8_RT2.plt"), "OK")
@@ -68,17 +70,22 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub EditPlotStopsAtStrayLineBetweenSections()
+    Public Sub EditPlotSkipsBlankLinesAndStopsAtStrayLineBetweenSections()
+        Dim sBlanks As String = WriteFile("P9_RT1.plt", ":transin", "txtPlotID,P9", ":end", "", ":point,LCCode,Size,CDFreq,Layer", "1,ABLA,12,3,1,40", ":end", "", ":comment", "calm", ":end")
         Dim sPlot As String = WriteFile("P9_RT1.plt", ":transin", "txtPlotID,P9", ":end", "stray", ":point,LCCode,Size,CDFreq,Layer", "1,ABLA,12,3,1,40", ":end")
         UI.Run(
             Sub()
                 Main.mnuEdit.PerformClick()
+                Assert.Equal({"1", "ABLA", "12", "3", "1", "40"}, Row(0))
+                Assert.Equal("calm", Main.txtComment.Text)
+                Main.mnuEdit.PerformClick()
                 Assert.Equal("P9", Main.txtPlotID.Text)
                 Assert.Equal(0, Main.grdTransect.Items.Count)
                 Assert.Equal("", Main.txtEditFile.Text)
-            End Sub, sPlot, "OK", "OK")
-        Assert.Contains("Error in transect file formatting", Shown(0))
-        Assert.Contains("Plot Data May Not Be Complete", Shown(1))
+            End Sub, sBlanks, "OK", sPlot, "OK", "OK")
+        Assert.Contains("Plot Data Loaded for Editing...", Shown(0))
+        Assert.Contains("Error in transect file formatting", Shown(1))
+        Assert.Contains("Plot Data May Not Be Complete", Shown(2))
     End Sub
 
     <Fact>

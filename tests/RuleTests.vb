@@ -16,12 +16,14 @@ Public Class RuleTests
         UI.Run(
             Sub()
                 Check(False, Function() fValPoint("x", 0, 100), "OK")
+                Check(False, Function() fValPoint("-", 0, 100), "OK")
                 Main.cboTransectPoints.Text = "50"
                 Check(False, Function() fValPoint("60", 0, 100), "No")
                 Check(True, Function() fValPoint("60", 0, 100), "Yes")
                 Assert.Equal(60, gLastPoint)
             End Sub)
-        Assert.StartsWith("TransIn Error|Point Error (0-50) 60", Shown(1))
+        Assert.Equal("TransIn Error|Non-Numeric Point Number: -", Shown(1))
+        Assert.StartsWith("TransIn Error|Point Error (0-50) 60", Shown(2))
     End Sub
 
     <Fact>
@@ -33,6 +35,7 @@ Public Class RuleTests
                 LoadSpecies()
                 Check(5, Function() fValSpecies("5", 0, 1000))
                 Check(-1, Function() fValSpecies("12", 0, 1000), "OK")
+                Check(-1, Function() fValSpecies("600", 0, 1000), "OK")
                 Check(5, Function() fValSpecies("fwd", 0, 1000))
                 Check(-9, Function() fValSpecies("XYZ", 0, 1000), "Yes")
                 Check(-1, Function() fValSpecies("XYZ", 0, 1000), "No")

@@ -12,6 +12,8 @@ Public Class SetupTests
                 Assert.Equal({"Trees", "Shrubs", "Fuels"}, oRoot.Nodes.Cast(Of TreeNode).Take(3).Select(Function(n) n.Text))
                 Assert.Equal("Huckleberry     VAME", oRoot.Nodes(1).Nodes(0).Text)
                 Assert.Equal(3, oRoot.Nodes(1).Nodes(0).Tag)
+                Assert.Equal("POTR", gsaSpeciesAlpha(2))
+                Assert.Equal({"Species", "Moss            MOSS"}, {oRoot.Nodes(3).Text, oRoot.Nodes(3).Nodes(0).Text})
             End Sub)
         Assert.StartsWith("TransIn: Message|Loaded ", Shown(0))
     End Sub

@@ -29,6 +29,9 @@ Public Class TransectTests
                 Assert.Equal({"FWD", "FWD", "FWD", "CWD", "PRO"}, Column(1))
                 Assert.Equal({"1", "10", "100", "", ""}, Column(2))
                 Assert.Equal({"6", "6", "6", "7", "8"}, Column(4))
+                Main.TabControl.SelectedTab = Main.tabTransect
+                Main.grdTransect.Items(3).Selected = True
+                Assert.Equal({"CWD", ""}, {Main.txtEntrySP.Text, Main.txtEntryHght.Text})
                 Main.menu_Fuel_Profiles.PerformClick()
                 Assert.Equal(5, Main.grdTransect.Items.Count)
                 Main.menu_Fuel_Profiles.PerformClick()
@@ -69,6 +72,15 @@ Public Class TransectTests
                 Main.grdTransect.Items(0).Selected = True
                 Assert.Equal({"C", "D"}, Column(1))
                 Assert.Equal("C", Main.txtEntrySP.Text)
+                Main.cmEdit.PerformClick()
+                Expect("OK")
+                EnterRow("1", "E", "x", "", "5", "")
+                Assert.Equal("E", Main.cmdRowEnter.Text)
+                Expect("OK")
+                Main.grdTransect.Items(1).Selected = True
+                Assert.Equal("x", Main.txtEntryDBH.Text)
+                EnterRow("1", "E", "", "", "5", "")
+                Assert.Equal({"E", "D"}, Column(1))
             End Sub)
     End Sub
 

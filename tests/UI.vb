@@ -78,16 +78,17 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' A species parameter file with groups Trees, Shrubs and Fuels and one species for each form
-    ''' the rules know: serial in columns 1 to 4, description 6 to 20, code 21 to 26, form 28 to 29.
+    ''' A species parameter file with groups Trees, Shrubs and Fuels, one species for each form the
+    ''' rules know, a species before the first group and a blank line: serial in columns 1 to 4,
+    ''' description 6 to 20, code 21 to 26, form 28 to 29.
     ''' </summary>
     Friend Function ParamFile(Optional ByVal sFirstLine As String = "1111 TransIn species") As String
-        Dim sLines As New List(Of String) From {sFirstLine, "G    Trees"}
-        For Each sSpecies As String In {"1|Subalpine fir|ABLA|C", "2|Aspen|POTR|H", "G|Shrubs", "3|Huckleberry|VAME|S",
-                                        "4|Bluegrass|POA|G", "G|Fuels", "5|Fine wood|FWD|B", "6|Coarse wood|CWD|B",
-                                        "7|Profile|PRO|B", "8|Rock|ROCK|B", "9|Road|ROAD|U"}
+        Dim sLines As New List(Of String) From {sFirstLine}
+        For Each sSpecies As String In {"10|Moss|MOSS|G", "G|Trees", "1|Subalpine fir|ABLA|C", "2|Aspen|POTR|H", "", "G|Shrubs",
+                                        "3|Huckleberry|VAME|S", "4|Bluegrass|POA|G", "G|Fuels", "5|Fine wood|FWD|B",
+                                        "6|Coarse wood|CWD|B", "7|Profile|PRO|B", "8|Rock|ROCK|B", "9|Road|ROAD|U"}
             Dim s As String() = sSpecies.Split("|"c)
-            If s(0) = "G" Then sLines.Add("G    " & s(1)) Else sLines.Add(String.Format("{0,-4} {1,-15}{2,-6} {3}", s))
+            If s.Length = 4 Then sLines.Add(String.Format("{0,-4} {1,-15}{2,-6} {3}", s)) Else sLines.Add(sSpecies.Replace("G|", "G    "))
         Next
         sLines.Add("end")
         Return WriteFile("species.dat", sLines.ToArray())

@@ -29,6 +29,9 @@ Public Class UtilityTests
                 Main.menuUtil_PlotSpecies.PerformClick()
                 Dim frm As TIApp.frmSpList = TIApp.My.MyProject.Forms.frmSpList
                 Pump(frm)
+                frm.MenuDone.PerformClick()
+                Assert.False(frm.Visible)
+                Main.menuUtil_PlotSpecies.PerformClick()
                 Dim oFuels As TreeNode = frm.trvSpecies.Nodes(0).Nodes(2)
                 frm.trvSpecies.SelectedNode = oFuels.Nodes(0)
                 Assert.Equal({"FWD", "1", "5"}, {Main.txtEntrySP.Text, Main.txtEntryDBH.Text, Main.txtEntryCP.Text})
