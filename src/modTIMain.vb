@@ -55,7 +55,7 @@ Module modTIMain
     Public gsaSpeciesAlpha() As String
     ''' <summary>
     ''' Group names in file order. The index of a name here is also the index of its node under the
-    ''' root of the species tree built by fLoadSpeciesViewer2.
+    ''' root of the species tree built by fLoadSpeciesViewer.
     ''' </summary>
     Public gsaSpeciesGroup() As String
     ''' <summary>
@@ -97,7 +97,7 @@ Module modTIMain
             If IO.File.Exists(OpenFileD.FileName) Then
                 gsParamfile = OpenFileD.FileName
                 frmTransIn.txtParamFile.Text = gsParamfile
-                Dim sTemp, sSerno, sCode, sDesc, sGroup As String
+                Dim sTemp, sForm, sCode, sDesc, sGroup As String
                 'load species into array from file
                 Using sr As New IO.StreamReader(gsParamfile)
                     ' The first line is only a marker check. If it does not start with 1111 the
@@ -139,7 +139,7 @@ Module modTIMain
                             iSerno = Left(sTemp, 4)
                             sDesc = Mid(sTemp, 6, 15)
                             sCode = Trim(Mid(sTemp, 21, 6))
-                            sSerno = Trim(Mid(sTemp, 28, 2))
+                            sForm = Trim(Mid(sTemp, 28, 2))
                             ' A serial above the current bound grows both arrays to exactly that
                             ' serial and keeps earlier rows; serial 620, for example, makes the
                             ' upper bound 620.
@@ -150,7 +150,7 @@ Module modTIMain
                             'else just assign value
                             gsaSpecies(0, iSerno) = sDesc
                             gsaSpecies(1, iSerno) = sCode
-                            gsaSpecies(2, iSerno) = sSerno
+                            gsaSpecies(2, iSerno) = sForm
                             gsaSpecies(3, iSerno) = sGroup
                             gsaSpeciesAlpha(iSerno) = sCode.ToUpper
                         End If
@@ -163,7 +163,7 @@ Module modTIMain
                     End If
                     sr.Close()
                     ' The species list form is created and hidden once so that its tree view
-                    ' exists before fLoadSpeciesViewer2 fills it.
+                    ' exists before fLoadSpeciesViewer fills it.
                     If My.Forms.m_frmSpList Is Nothing Then
                         frmSpList.Visible = False
                         frmSpList.Show()
@@ -171,7 +171,7 @@ Module modTIMain
                     End If
                     ' The load counts as successful only if the tree was built, which needs at
                     ' least one species record.
-                    If fLoadSpeciesViewer2() Then
+                    If fLoadSpeciesViewer() Then
                         gbSpeciesLoaded = True
                         fOK = True
                         Return fOK
@@ -392,48 +392,48 @@ Module modTIMain
         Dim fOK As Boolean = False
         Dim itmTemp As ListViewItem
         Dim listLastRec As ListView.ListViewItemCollection = frmTransIn.grdTransect.Items
-        Dim iPoint As String
+        Dim sPoint As String
         If listLastRec.Count > 0 Then
             itmTemp = listLastRec(listLastRec.Count - 1)
-            iPoint = itmTemp.SubItems(0).Text 'get point from last row in table
+            sPoint = itmTemp.SubItems(0).Text 'get point from last row in table
             ' The next point is the last row's point plus one, so 12 gives 13. Str puts a leading
             ' space before positive numbers, which Trim removes.
-            iPoint = Trim(Str(CInt(iPoint) + 1))
+            sPoint = Trim(Str(CInt(sPoint) + 1))
         Else
             ' An empty grid starts the profile rows at point 1.
-            iPoint = "1"
+            sPoint = "1"
         End If
         'then add points for routine fuel profiles at the end of the plot 
         If MsgBox("Do you want to add Fuel Profile Records?", MsgBoxStyle.YesNo, "TransIn") = MsgBoxResult.Yes Then
-            itmTemp = New ListViewItem(iPoint)
+            itmTemp = New ListViewItem(sPoint)
             itmTemp.SubItems.Add("FWD")
             itmTemp.SubItems.Add("1")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
             itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
-            itmTemp = New ListViewItem(iPoint)
+            itmTemp = New ListViewItem(sPoint)
             itmTemp.SubItems.Add("FWD")
             itmTemp.SubItems.Add("10")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
             itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
-            itmTemp = New ListViewItem(iPoint)
+            itmTemp = New ListViewItem(sPoint)
             itmTemp.SubItems.Add("FWD")
             itmTemp.SubItems.Add("100")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("6")
             itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
-            itmTemp = New ListViewItem(iPoint)
+            itmTemp = New ListViewItem(sPoint)
             itmTemp.SubItems.Add("CWD")
             itmTemp.SubItems.Add("")
             itmTemp.SubItems.Add("0")
             itmTemp.SubItems.Add("7")
             itmTemp.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(itmTemp)
-            itmTemp = New ListViewItem(iPoint)
+            itmTemp = New ListViewItem(sPoint)
             itmTemp.SubItems.Add("PRO")
             itmTemp.SubItems.Add("")
             itmTemp.SubItems.Add("0")
@@ -452,7 +452,7 @@ Module modTIMain
     Public Function fValidateTransect() As Boolean
         Dim fOK As Boolean
         Dim sTestval(5) As String
-        Dim sMin, sMax As Integer
+        Dim iMin, iMax As Integer
         If frmTransIn.chkValidation.Checked = True Then 'validate only if validation checked
             fValidateTransect = False
             'New approach - simpler to just check values in text box
@@ -470,28 +470,28 @@ Module modTIMain
             For iTEntry As Integer = 0 To sTestval.GetUpperBound(0) 'has to be 6 or less to be good
                 ' Minimum and maximum are stored as text and converted to Integer here; Option
                 ' Strict Off allows the implicit conversion.
-                sMin = gsaTransAttrib(iTEntry, 1) 'get min & max of transect item from settings array
-                sMax = gsaTransAttrib(iTEntry, 2)
+                iMin = gsaTransAttrib(iTEntry, 1) 'get min & max of transect item from settings array
+                iMax = gsaTransAttrib(iTEntry, 2)
                 'evaluate each item based on the longcode of the previous entry
                 Select Case iTEntry
                     Case 0 'Point
-                        fOK = fValPoint(sTestval(iTEntry), sMin, sMax) 'call this function to hold last point and show point comments
+                        fOK = fValPoint(sTestval(iTEntry), iMin, iMax) 'call this function to hold last point and show point comments
                     Case 1 'Species/LC code
-                        iSp = fValSpecies(sTestval(iTEntry), sMin, sMax)
+                        iSp = fValSpecies(sTestval(iTEntry), iMin, iMax)
                         ' fValSpecies returns -1 for a rejected code. An accepted code that is not
                         ' in the list comes back as -9, which passes this test but gives the later
                         ' validators no form.
                         If iSp <> -1 Then fOK = True Else fOK = False
                     Case 2 'DBH
-                        fOK = fValDBH(sTestval(iTEntry), iSp, sMin, sMax)
+                        fOK = fValDBH(sTestval(iTEntry), iSp, iMin, iMax)
                     Case 3 'crown diameter
-                        fOK = fValCrownDiameter(sTestval(iTEntry), iSp, sMin, sMax)
+                        fOK = fValCrownDiameter(sTestval(iTEntry), iSp, iMin, iMax)
                     Case 4 'Crown Position
                         ' The layer step uses the fixed ranges inside fValCrownPosition rather
                         ' than the settings range.
                         fOK = fValCrownPosition(sTestval(iTEntry), iSp)
                     Case 5 'height
-                        fOK = fValHeight(sTestval(iTEntry), iSp, sMin, sMax)
+                        fOK = fValHeight(sTestval(iTEntry), iSp, iMin, iMax)
                 End Select
                 If Not fOK Then
                     fValidateTransect = False
@@ -606,17 +606,17 @@ Module modTIMain
     ''' pass. Anything else, including no loaded list, accepts a blank or a number in range. For
     ''' example FWD with 50 is rejected and FWD with 10 is accepted.
     ''' </summary>
-    Public Function fValDBH(ByVal sInputValue As String, ByVal sSpeciesIdx As Integer, ByVal iMinDBH As Integer, ByVal iMaxDBH As Integer) As Boolean
+    Public Function fValDBH(ByVal sInputValue As String, ByVal iSpeciesIdx As Integer, ByVal iMinDBH As Integer, ByVal iMaxDBH As Integer) As Boolean
         fValDBH = False
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sInputValue) Or sInputValue = "" Then
-            'get form and litter code from sSpeciesIdx
+            'get form and litter code from iSpeciesIdx
             Dim sForm, sLongcode As String
             ' A negative index (-1 or -9) or an unloaded list leaves form and code empty, which
             ' selects the Case Else branch.
-            If gbSpeciesLoaded And sSpeciesIdx >= 0 Then
-                sForm = Trim(gsaSpecies(2, sSpeciesIdx))
-                sLongcode = Trim(gsaSpecies(1, sSpeciesIdx))
+            If gbSpeciesLoaded And iSpeciesIdx >= 0 Then
+                sForm = Trim(gsaSpecies(2, iSpeciesIdx))
+                sLongcode = Trim(gsaSpecies(1, iSpeciesIdx))
             Else
                 sForm = ""
                 sLongcode = ""
@@ -658,15 +658,15 @@ Module modTIMain
     ''' with blanks refused, other forms allow a blank, and a message is shown when the range check
     ''' fails. Text that does not match the number pattern gets a message and returns False.
     ''' </summary>
-    Public Function fValCrownDiameter(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer, ByVal iMinCD As Integer, ByVal iMaxCD As Integer) As Boolean
+    Public Function fValCrownDiameter(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer, ByVal iMinCD As Integer, ByVal iMaxCD As Integer) As Boolean
 
         fValCrownDiameter = False
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sInputValue) Or sInputValue = "" Then
             'form is required to process, T - is TRACE subst for T,R,G,S allowed for list not in .dat file
             Dim sForm As String
-            If gbSpeciesLoaded And sSpeciesIdx >= 0 Then
-                sForm = Trim(gsaSpecies(2, sSpeciesIdx))
+            If gbSpeciesLoaded And iSpeciesIdx >= 0 Then
+                sForm = Trim(gsaSpecies(2, iSpeciesIdx))
             Else
                 sForm = ""
             End If
@@ -695,7 +695,7 @@ Module modTIMain
     ''' is made positive first, 9 (trace) is accepted for every form, and a blank or non-numeric
     ''' value is refused.
     ''' </summary>
-    Public Function fValCrownPosition(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer) As Boolean
+    Public Function fValCrownPosition(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer) As Boolean
         'Form is required to process but if using litter code then code type is required to do more complex error checks
         'form, litter , description - 
         Dim iCP, iCPDC, iMinCP, iMaxCP, iMinDC, iMaxDC As Integer
@@ -710,9 +710,9 @@ Module modTIMain
             ' Math.Abs turns -24 into 24, so a leading minus sign does not change which rule
             ' applies.
             iCP = Math.Abs(CInt(sInputValue)) 'may have absolute value issue if starting value is decay class? if la is negative
-            If gbSpeciesLoaded And sSpeciesIdx >= 0 Then
-                sForm = Trim(gsaSpecies(2, sSpeciesIdx))
-                sLongcode = Trim(gsaSpecies(1, sSpeciesIdx))
+            If gbSpeciesLoaded And iSpeciesIdx >= 0 Then
+                sForm = Trim(gsaSpecies(2, iSpeciesIdx))
+                sLongcode = Trim(gsaSpecies(1, iSpeciesIdx))
             Else
                 sForm = ""
                 sLongcode = ""
@@ -812,15 +812,15 @@ Module modTIMain
     ''' a blank, other forms allow one, and fValidateNum performs the range check. Text that does
     ''' not match the number pattern gets a message and returns False.
     ''' </summary>
-    Public Function fValHeight(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer, ByVal iMinHT As Integer, ByVal iMaxHT As Integer) As Boolean
+    Public Function fValHeight(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer, ByVal iMinHT As Integer, ByVal iMaxHT As Integer) As Boolean
 
         fValHeight = False
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sInputValue) Or sInputValue = "" Then
             'form is required to process, T - is TRACE subst for T,R,G,S allowed for list not in .dat file
             Dim sForm As String
-            If gbSpeciesLoaded And sSpeciesIdx >= 0 Then
-                sForm = Trim(gsaSpecies(2, sSpeciesIdx))
+            If gbSpeciesLoaded And iSpeciesIdx >= 0 Then
+                sForm = Trim(gsaSpecies(2, iSpeciesIdx))
             Else
                 sForm = ""
             End If
@@ -1001,8 +1001,8 @@ EndFunction:
     ''' labelled with its description followed by its code. The function returns False with a
     ''' message when no species record was loaded.
     ''' </summary>
-    Public Function fLoadSpeciesViewer2() As Boolean
-        Dim sSpecies, iTreeLoc As Integer
+    Public Function fLoadSpeciesViewer() As Boolean
+        Dim iSpecies, iTreeLoc As Integer
         Dim sGroup As String
         Dim sTemp As String
         Dim parentNode As System.Windows.Forms.TreeNode
@@ -1019,27 +1019,27 @@ EndFunction:
                 parentNode = New System.Windows.Forms.TreeNode(sGroup)
                 rootNode.Nodes.Add(sGroup)
             Next
-            For sSpecies = 0 To UBound(gsaSpecies, 2)
+            For iSpecies = 0 To UBound(gsaSpecies, 2)
                 ' Serials with no record have no description and get no node.
-                If gsaSpecies(0, sSpecies) = "" Then GoTo next_iSpecies
-                sTemp = gsaSpecies(0, sSpecies) & " " & gsaSpecies(1, sSpecies)
-                sGroup = gsaSpecies(3, sSpecies)
+                If gsaSpecies(0, iSpecies) = "" Then GoTo next_iSpecies
+                sTemp = gsaSpecies(0, iSpecies) & " " & gsaSpecies(1, iSpecies)
+                sGroup = gsaSpecies(3, iSpecies)
                 childNode = New System.Windows.Forms.TreeNode(sTemp)
                 ' Tag holds the species serial, which is the index of the species' row in
                 ' gsaSpecies.
-                childNode.Tag = sSpecies 'pass pointer from sSpecies via index to parent nodes
+                childNode.Tag = iSpecies 'pass pointer from iSpecies via index to parent nodes
                 'one point that might be more efficient is to set a size limit to the dta structure to avoid all the garbage collection
                 rootNode.Nodes(Array.IndexOf(gsaSpeciesGroup, sGroup)).Nodes.Add(childNode)
 next_iSpecies:
             Next
             frmSpList.trvSpecies.Nodes.Add(rootNode)
             frmSpList.trvSpecies.EndUpdate()
-            fLoadSpeciesViewer2 = True
+            fLoadSpeciesViewer = True
             ' The species figure is the upper bound of gsaSpecies, that is the highest serial, so
             ' it includes slots that have no record.
             MsgBox("Loaded " & rootNode.Nodes.Count & " Groups and " & UBound(gsaSpecies, 2) & "Species", , "TransIn: Message")
         Else
-            fLoadSpeciesViewer2 = False
+            fLoadSpeciesViewer = False
             MsgBox("No Species Codes Loaded into Help - Parameter File Error", MsgBoxStyle.OkOnly, "TransIn: Warning")
         End If
     End Function
@@ -1238,9 +1238,9 @@ next_iSpecies:
                         Dim sValue As String = fParseString(sRawString, 1) 'modified for given data structure
                         ' Header names are control names, as written by fSaveCSVData. A name with
                         ' no matching control only produces a message, and loading goes on.
-                        Dim oTxtBox As Control = fGetControl(frmTransIn, sName)
-                        If Not oTxtBox Is Nothing Then
-                            oTxtBox.Text = sValue
+                        Dim oCtrl As Control = fGetControl(frmTransIn, sName)
+                        If Not oCtrl Is Nothing Then
+                            oCtrl.Text = sValue
                         Else
                             MsgBox("Data entry field " & sName & " not found", MsgBoxStyle.OkOnly, "TransIn")
                         End If
@@ -1273,15 +1273,15 @@ next_iSpecies:
                                 itmTemp.SubItems.Add(fParseString(sRawString, iArg))
                             Next iArg
                             ' Need to add tag information if tag exists
-                            Dim sComment As String
-                            sComment = (fParseString(sRawString, iArg))
+                            Dim sGrowth As String
+                            sGrowth = (fParseString(sRawString, iArg))
                             ' When any of fields 6, 7 and 8 is not empty, they are joined back
                             ' with commas into Tag, which fSaveCSVData appends to the row again
                             ' on save.
-                            If sComment <> "" Or fParseString(sRawString, iArg + 1) <> "" Or fParseString(sRawString, iArg + 2) <> "" Then
-                                sComment = sComment & "," & fParseString(sRawString, iArg + 1)
-                                sComment = sComment & "," & fParseString(sRawString, iArg + 2)
-                                itmTemp.Tag = sComment
+                            If sGrowth <> "" Or fParseString(sRawString, iArg + 1) <> "" Or fParseString(sRawString, iArg + 2) <> "" Then
+                                sGrowth = sGrowth & "," & fParseString(sRawString, iArg + 1)
+                                sGrowth = sGrowth & "," & fParseString(sRawString, iArg + 2)
+                                itmTemp.Tag = sGrowth
                             End If
                             frmTransIn.grdTransect.Items.Add(itmTemp)
                         End If
@@ -1350,22 +1350,22 @@ next_iSpecies:
             End If
         End If
         'set common file name
-        Dim sTransectFileName, sTransFile, sName, sTime, sDate, sPlotName, sSaveName As String
+        Dim sTransectFileName, sTransFile, sTarget, sTime, sDate, sBackupFile, sSaveName As String
         'Get plot name and Transect ID and check for data in header
-        sName = Trim(frmTransIn.txtGPSTarget.Text.ToUpper)
+        sTarget = Trim(frmTransIn.txtGPSTarget.Text.ToUpper)
         '.text is the code and will look like PLOTID_PNW01_RT1_AZ5 but will not be here. Only need target
-        sTransFile = sPlotID & "_" & sName & ".plt" 'added back in target info
+        sTransFile = sPlotID & "_" & sTarget & ".plt" 'added back in target info
         ' For plot p7 and target rt1 this gives P7_RT1.plt in gsDataDirectory.
         sTransectFileName = gsDataDirectory & "\" & sTransFile
-        sSaveName = sPlotID & "_" & sName 'str output full name plot ID and transectID - do to GPS ID frmTransIn.txtGPSTarget.Text.ToUpper.Trim
+        sSaveName = sPlotID & "_" & sTarget 'str output full name plot ID and transectID - do to GPS ID frmTransIn.txtGPSTarget.Text.ToUpper.Trim
         'Get the machine save directory - use the same acession number for the file.
-        sPlotName = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        sBackupFile = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         'compose key file name to stick in folder as backup
         sDate = Date.Today.ToShortDateString.Replace("/", "")
         ' Separators are removed from the short date and time so they can be part of a file name.
         ' The time is to the minute, so two saves in the same minute write the same backup name.
         sTime = Now.ToShortTimeString.Replace(":", "") 'lets make unique by loading down to the nearest minute
-        sPlotName = sPlotName & "\" & sSaveName & sDate.Trim & "_" & sTime.Trim & ".plk" '- this naming works for editing version
+        sBackupFile = sBackupFile & "\" & sSaveName & sDate.Trim & "_" & sTime.Trim & ".plk" '- this naming works for editing version
 
         'file is written if dialog returns YES or if no file of the same name exists
         If IO.File.Exists(sTransectFileName) Then
@@ -1380,7 +1380,7 @@ next_iSpecies:
             fSaveData = True
             ' The backup is written only after the main file has saved, and its result is not
             ' checked.
-            fSaveCSVData(sPlotName) 'save back up plot key file to My Documents.
+            fSaveCSVData(sBackupFile) 'save back up plot key file to My Documents.
         Else : fSaveData = False
         End If
     End Function
