@@ -1,4 +1,3 @@
-Imports VB = Microsoft.VisualBasic
 Public Class frmPlotSpList
  ''' <summary>
  ''' Rebuilds the species list from the transect grid each time the form is activated, so an empty

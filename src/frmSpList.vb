@@ -8,7 +8,6 @@ Public Class frmSpList
     '''   selected in Tree View control.</summary>
     Private Sub subSetSpecies()
 
-        Dim oTag As Object
         Dim strTag As String
         Dim sCodeType As String
         Dim sCodeName As String
@@ -17,8 +16,7 @@ Public Class frmSpList
 
         ' Node Tags hold an index into gsaSpeciesAlpha and gsaSpecies; callers only reach here
         ' after checking that the Tag is not Nothing.
-        oTag = trvSpecies.SelectedNode.Tag
-        strTag = oTag.ToString
+        strTag = trvSpecies.SelectedNode.Tag.ToString
 
         sCodeLine = gsaSpeciesAlpha(CInt(strTag))
 

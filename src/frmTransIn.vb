@@ -110,8 +110,6 @@ Public Class frmTransIn
   ''' tree can be typed.
   ''' </summary>
   Private Sub cmdRowEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRowEnter.Click
-    Dim i As ListViewItem = New ListViewItem
-    Dim bValid As Boolean
 
     If cmdRowEnter.Text = "E" Then 'User wants to exit edit
       If fValidateTransect() Then
@@ -132,8 +130,7 @@ Public Class frmTransIn
       End If
     Else
 
-      bValid = fValidateTransect()
-      If bValid Then
+      If fValidateTransect() Then
         If fAddRow() Then
           ' The newly added row is taken to be the last item, so Count - 1 selects it.
           grdTransect.Items(grdTransect.Items.Count - 1).Selected = True
@@ -190,7 +187,6 @@ Public Class frmTransIn
   ''' the boxes itself; it relies on the selection change having loaded the row already.
   ''' </summary>
   Private Sub cmEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmEdit.Click  'preserve  the original row
-    Dim i As ListViewItem
     Dim iSel As ListView.SelectedIndexCollection
 
     iSel = grdTransect.SelectedIndices()
@@ -199,7 +195,6 @@ Public Class frmTransIn
       cmdRowEnter.BackColor = Color.HotPink ' hot pink
       gEditRow = iSel(0)
 
-      i = grdTransect.Items(iSel.Item(0))
       txtEntryPNT.Focus()
       txtEntryPNT.SelectAll()
 
@@ -229,7 +224,6 @@ Public Class frmTransIn
   ''' fills it through fReplaceRow.
   ''' </summary>
   Private Sub cmInsertHere_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmInsertHere.Click 'inserts a blank row at the selected location
-    Dim i As ListViewItem = New ListViewItem
     Dim iSel As ListView.SelectedIndexCollection
     Dim iSelNext As Integer
 
@@ -335,7 +329,6 @@ Public Class frmTransIn
   End Sub
 
   Private Sub MenuTransInHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_TransInHelp.Click
-    Dim nRetVal As Integer
     Dim sHelpFileTI As String
     Dim sAppDataTI As String
     Dim sHelpCmd As String
@@ -351,7 +344,7 @@ Public Class frmTransIn
         ' Opens the browser through Shell with the quoted browser path and the quoted file as its
         ' argument. A missing file gets a message naming the folder, and any exception gets a
         ' generic message.
-        nRetVal = Shell(sHelpCmd, AppWinStyle.NormalFocus)
+        Shell(sHelpCmd, AppWinStyle.NormalFocus)
       Else
         MsgBox("Sorry, help file not found in: " & sAppDataTI, , "TransIn Help")
       End If
@@ -362,7 +355,6 @@ Public Class frmTransIn
   End Sub
 
   Private Sub MenuFieldProc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_FieldProc.Click
-    Dim nRetVal As Integer
     Dim sHelpFileTI As String
     Dim sAppDataTI As String
     Dim sHelpCmd As String
@@ -377,7 +369,7 @@ Public Class frmTransIn
     Try
       If IO.File.Exists(sHelpFileTI) Then
         sHelpCmd = Chr(34) & "\Windows\iexplore.exe" & Chr(34) & " " & Chr(34) & sHelpFileTI & Chr(34)
-        nRetVal = Shell(sHelpCmd, AppWinStyle.NormalFocus)
+        Shell(sHelpCmd, AppWinStyle.NormalFocus)
       Else
         MsgBox("Sorry, help file not found in: " & sAppDataTI, , "TransIn Help")
       End If

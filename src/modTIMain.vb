@@ -83,7 +83,6 @@ Module modTIMain
     Public Function fLoadParameterFile() As Boolean
         Dim fOK As Boolean = False
         Dim OpenFileD As New OpenFileDialog
-        Dim sParamfile As String
         Dim iSerno As Integer
         If gsDataDirectory <> "" Then
             OpenFileD.InitialDirectory = gsDataDirectory
@@ -511,7 +510,6 @@ Module modTIMain
     ''' entering 5 shows the reminder for 5, and entering 5 again shows nothing.
     ''' </summary>
     Public Function fValPoint(ByVal sPointNum As String, ByVal iMinPoint As Integer, ByVal iMaxPoint As Integer) As Boolean
-        Dim bOK As Boolean = False
         Dim iPoint As Integer
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sPointNum) Then
@@ -539,7 +537,6 @@ Module modTIMain
     ''' of gsPointFlagArray are passed over without a message, and the function always returns True.
     ''' </summary>
     Public Function fPointMessage(ByVal sInpoint As String) As Boolean
-        Dim bOK As Boolean = False
         Dim iPoint As Integer
         iPoint = CInt(sInpoint)
         If iPoint <= UBound(gsPointFlagArray) Then
@@ -550,8 +547,7 @@ Module modTIMain
                 End If
             End If
         End If
-        bOK = True
-        Return bOK
+        Return True
     End Function
     ''' <summary>
     ''' Returns the species serial for a known code, -9 for a code accepted without a match, or -1
@@ -706,7 +702,7 @@ Module modTIMain
         fValCrownPosition = False
         Dim reg As New Regex(gsRegExNumPattern)
         If reg.IsMatch(sInputValue) Then
-            Dim sForm, sLongcode, sDesc As String
+            Dim sForm, sLongcode As String
             ' Math.Abs turns -24 into 24, so a leading minus sign does not change which rule
             ' applies.
             iCP = Math.Abs(CInt(sInputValue)) 'may have absolute value issue if starting value is decay class? if la is negative
@@ -873,7 +869,7 @@ Module modTIMain
             ' Because the absolute value is taken, a minus sign never fails the range check.
             dInputVal = Math.Abs(Val(sInputValue))
             If dInputVal > iMaxValue Or dInputVal < iMinValue Then
-                If MsgBox(sValueName & " Error (" & CStr(iMinValue) & "-" & iMaxValue & ") " & sInputValue & vbCrLf & "Do you want to Accept this Value?", vbYesNo, "TransIn Error") = vbNo Then
+                If MsgBox(sValueName & " Error (" & iMinValue & "-" & iMaxValue & ") " & sInputValue & vbCrLf & "Do you want to Accept this Value?", vbYesNo, "TransIn Error") = vbNo Then
                     fValidateNum = False
                 Else : fValidateNum = True
                 End If
@@ -1002,10 +998,9 @@ EndFunction:
     ''' message when no species record was loaded.
     ''' </summary>
     Public Function fLoadSpeciesViewer() As Boolean
-        Dim iSpecies, iTreeLoc As Integer
+        Dim iSpecies As Integer
         Dim sGroup As String
         Dim sTemp As String
-        Dim parentNode As System.Windows.Forms.TreeNode
         Dim childNode As System.Windows.Forms.TreeNode
 
         If Array.Exists(gsaSpeciesAlpha, Function(sCode) sCode <> "") Then 'Check if any species record was loaded - if none then code load failed.
@@ -1016,7 +1011,6 @@ EndFunction:
             ' Group nodes are added in array order so that Array.IndexOf on gsaSpeciesGroup gives
             ' the node index used below.
             For Each sGroup In gsaSpeciesGroup
-                parentNode = New System.Windows.Forms.TreeNode(sGroup)
                 rootNode.Nodes.Add(sGroup)
             Next
             For iSpecies = 0 To UBound(gsaSpecies, 2)
@@ -1048,7 +1042,7 @@ next_iSpecies:
     ''' size, crown frequency, layer, height.
     ''' </summary>
     Public Function fAddRow() As Boolean
-        Dim itmTemp As New ListViewItem
+        Dim itmTemp As ListViewItem
         fAddRow = False
         'load data into the list 
         itmTemp = New ListViewItem(Trim(frmTransIn.txtEntryPNT.Text))
@@ -1066,7 +1060,7 @@ next_iSpecies:
     ''' shows a message.
     ''' </summary>
     Public Function fInsertRow(ByVal iEditItem As Integer) As Boolean
-        Dim itmTemp As New ListViewItem
+        Dim itmTemp As ListViewItem
         fInsertRow = False
         If iEditItem >= 0 Then
             'Insert a new row
@@ -1089,7 +1083,7 @@ next_iSpecies:
     ''' shows a message.
     ''' </summary>
     Public Function fReplaceRow(ByVal iEditItem As Integer) As Boolean
-        Dim itmTemp As New ListViewItem
+        Dim itmTemp As ListViewItem
         fReplaceRow = False
         If iEditItem >= 0 And iEditItem < frmTransIn.grdTransect.Items.Count Then
             itmTemp = New ListViewItem(frmTransIn.txtEntryPNT.Text)
@@ -1207,8 +1201,6 @@ next_iSpecies:
         fLoadCSVData = False
         Dim sRawString As String
         Dim itmTemp As New ListViewItem
-        Dim iRow As Integer
-        Dim sTemp As String
 
         If IO.File.Exists(sTransectFileName) Then ' check to enesure that we are looking at transect data
         Else
@@ -1218,7 +1210,6 @@ next_iSpecies:
         End If
         'open file and read data into text box and list - new format says prob to load keys into a collection for validate and sort operations
         Using srFile As New IO.StreamReader(sTransectFileName)
-            iRow = 0
 
             'read the file header. Loads entry items to be edited from file into grdTransect list view.
             'Then resaves data to file after a file header is placed at the top of the file
@@ -1394,12 +1385,11 @@ next_iSpecies:
         'save data syntax will be <name>,<value>,<name>,<value> for a settings (key) file
         'required to save full header for data collection. data file written when a plot is finished can just have
         'point info not all some turn this off when reading header in?
-        Dim sPsetting, sPdata() As String
-        Dim sTemp, sName, sValue As String
+        Dim sPdata() As String
+        Dim sTemp As String
         Dim ctlTemp As Control
         Dim cboTemp As ComboBox
         Dim txtTemp As TextBox
-        Dim tabTemp As TabControl
         Dim itmTemp As ListViewItem
         fSaveCSVData = False
         'First save the header locations and information for all controls or until an empty line encountered
@@ -1410,7 +1400,6 @@ next_iSpecies:
 
             colHeaderControls.Clear()
             subLoadControlArray(frmTransIn)
-            tabTemp = frmTransIn.TabControl
             For Each ctlTemp In colHeaderControls
                 'Loop Through all tab controls, load header data and find text, save properties
                 If TypeOf ctlTemp Is TextBox Then
