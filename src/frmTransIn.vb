@@ -22,7 +22,7 @@ Public Class frmTransIn
     cboCanopyPos.Visible = False
     fLoadCanopyPosValues()
     'Version Display
-    lblVersion.Text = "10.120711"
+    lblVersion.Text = gsVersion
   End Sub
 
   Private Sub cmdSave_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
@@ -411,19 +411,19 @@ Public Class frmTransIn
   Private Sub frmTransIn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
 
-    If e.KeyCode = 38 Then 'Up Arrow
+    If e.KeyCode = Keys.Up Then
     End If
 
-    If e.KeyCode = 40 Then 'Down Arrow
+    If e.KeyCode = Keys.Down Then
     End If
 
-    If e.KeyCode = 37 Then 'Left Arrow
+    If e.KeyCode = Keys.Left Then
     End If
 
-    If e.KeyCode = 39 Then 'Right  Arrow
+    If e.KeyCode = Keys.Right Then
     End If
 
-    If e.KeyCode = 13 Then 'Enter
+    If e.KeyCode = Keys.Enter Then
     End If
 
   End Sub
