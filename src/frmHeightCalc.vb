@@ -32,45 +32,45 @@ Public Class frmHeightCalc
     ''' </summary>
     Public Function fCalcHeight() As Boolean
         fCalcHeight = True
-        Dim dblA, dblB, dblC, dblD, dblE, dblF, dblG, dblH, dblI, dblHeight As Double
+        Dim dblBaseAngle, dblBaseRad, dblHorizDist, dblSlopeAngle, dblSlopeRad, dblDistance, dblTopAngle, dblTopRad, dblHeight As Double
         Dim strAngleUnits, strDistUnits As String
 
         If IsNumeric(txtAngleToTop.Text) And IsNumeric(txtAngleToBase.Text) And IsNumeric(txtSlopeAngle.Text) And IsNumeric(txtHorizDist.Text) Then
-            dblH = txtAngleToTop.Text
-            dblB = txtAngleToBase.Text
-            dblE = txtSlopeAngle.Text
-            dblG = txtHorizDist.Text
+            dblTopAngle = txtAngleToTop.Text
+            dblBaseAngle = txtAngleToBase.Text
+            dblSlopeAngle = txtSlopeAngle.Text
+            dblDistance = txtHorizDist.Text
             strAngleUnits = cboAngleUnits.Text
             strDistUnits = cboDistUnits.Text
 
             ' Converts metres to feet, so the height comes out in feet for either unit, e.g. 10 M
             ' becomes 32.808.
             If strDistUnits = "M" Then
-                dblG = dblG * 3.2808
+                dblDistance = dblDistance * 3.2808
             End If
 
             ' If the angle text matches no case, dblHeight stays 0 and 0 is shown.
             Select Case strAngleUnits
                 Case "Degrees"
-                    dblC = dblB * (PI / 180)
-                    dblI = dblH * (PI / 180)
-                    dblF = dblE * (PI / 180)
-                    dblD = Cos(dblF) * dblG
-                    ' With horizontal distance D, height is D times the difference of the
+                    dblBaseRad = dblBaseAngle * (PI / 180)
+                    dblTopRad = dblTopAngle * (PI / 180)
+                    dblSlopeRad = dblSlopeAngle * (PI / 180)
+                    dblHorizDist = Cos(dblSlopeRad) * dblDistance
+                    ' The height is the horizontal distance times the difference of the
                     ' tangents, e.g. top 30, base -5, slope 0, distance 100 gives 100 × (0.5774 +
                     ' 0.0875) ≈ 66.5.
-                    dblHeight = dblD * (Tan(dblI) - Tan(dblC))
+                    dblHeight = dblHorizDist * (Tan(dblTopRad) - Tan(dblBaseRad))
 
                 Case "1:66 Topo"
-                    dblD = dblG * Cos(Atan(dblE / 66))
+                    dblHorizDist = dblDistance * Cos(Atan(dblSlopeAngle / 66))
                     ' A topo reading over 66 is a tangent, e.g. top 60, base -6, slope 0, distance
                     ' 66 gives (66 / 66) × 66 = 66.
-                    dblHeight = (dblD / 66) * (dblH - dblB)
+                    dblHeight = (dblHorizDist / 66) * (dblTopAngle - dblBaseAngle)
 
                 Case "% Percent"
-                    dblD = dblG * Cos(Atan(dblE / 100))
+                    dblHorizDist = dblDistance * Cos(Atan(dblSlopeAngle / 100))
                     ' For example, top 50, base -10, slope 0 and distance 100 give 1 × 60 = 60.
-                    dblHeight = (dblD / 100) * (dblH - dblB)
+                    dblHeight = (dblHorizDist / 100) * (dblTopAngle - dblBaseAngle)
             End Select
 
             txtCalcHeight.Text = dblHeight

@@ -23,7 +23,7 @@ Partial Class frmTransIn
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
     Me.mainMenu1 = New System.Windows.Forms.MainMenu
-    Me.MenuItem1 = New System.Windows.Forms.MenuItem
+    Me.mnuTransIn = New System.Windows.Forms.MenuItem
     Me.mnuExit = New System.Windows.Forms.MenuItem
     Me.mnuHelp = New System.Windows.Forms.MenuItem
     Me.mnuHelp_FieldProc = New System.Windows.Forms.MenuItem
@@ -36,7 +36,7 @@ Partial Class frmTransIn
     Me.mnuOpenSettingsFile = New System.Windows.Forms.MenuItem
     Me.mnuSetDataPath = New System.Windows.Forms.MenuItem
     Me.MenuUtilities = New System.Windows.Forms.MenuItem
-    Me.menuUtil_PlotSpecies = New System.Windows.Forms.MenuItem
+    Me.menuUtil_SpeciesList = New System.Windows.Forms.MenuItem
     Me.menu_Calc_Tree_Hght = New System.Windows.Forms.MenuItem
     Me.menu_Fuel_Profiles = New System.Windows.Forms.MenuItem
     Me.TabControl = New System.Windows.Forms.TabControl
@@ -69,7 +69,7 @@ Partial Class frmTransIn
     Me.cboStartDirection = New System.Windows.Forms.ComboBox
     Me.lblCrew = New System.Windows.Forms.Label
     Me.lblInterval = New System.Windows.Forms.Label
-    Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
+    Me.dtpDate = New System.Windows.Forms.DateTimePicker
     Me.lblDate = New System.Windows.Forms.Label
     Me.lblAzimuth = New System.Windows.Forms.Label
     Me.txtDate = New System.Windows.Forms.TextBox
@@ -166,20 +166,20 @@ Partial Class frmTransIn
     '
     'mainMenu1
     '
-    Me.mainMenu1.MenuItems.Add(Me.MenuItem1)
+    Me.mainMenu1.MenuItems.Add(Me.mnuTransIn)
     Me.mainMenu1.MenuItems.Add(Me.MenuUtilities)
     '
-    'MenuItem1
+    'mnuTransIn
     '
-    Me.MenuItem1.MenuItems.Add(Me.mnuExit)
-    Me.MenuItem1.MenuItems.Add(Me.mnuHelp)
-    Me.MenuItem1.MenuItems.Add(Me.mnuSave)
-    Me.MenuItem1.MenuItems.Add(Me.mnuNewPlot)
-    Me.MenuItem1.MenuItems.Add(Me.mnuEdit)
-    Me.MenuItem1.MenuItems.Add(Me.mnuOpenParamFile)
-    Me.MenuItem1.MenuItems.Add(Me.mnuOpenSettingsFile)
-    Me.MenuItem1.MenuItems.Add(Me.mnuSetDataPath)
-    Me.MenuItem1.Text = "TransIn Menu"
+    Me.mnuTransIn.MenuItems.Add(Me.mnuExit)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuHelp)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuSave)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuNewPlot)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuEdit)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuOpenParamFile)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuOpenSettingsFile)
+    Me.mnuTransIn.MenuItems.Add(Me.mnuSetDataPath)
+    Me.mnuTransIn.Text = "TransIn Menu"
     '
     'mnuExit
     '
@@ -230,14 +230,14 @@ Partial Class frmTransIn
     '
     'MenuUtilities
     '
-    Me.MenuUtilities.MenuItems.Add(Me.menuUtil_PlotSpecies)
+    Me.MenuUtilities.MenuItems.Add(Me.menuUtil_SpeciesList)
     Me.MenuUtilities.MenuItems.Add(Me.menu_Calc_Tree_Hght)
     Me.MenuUtilities.MenuItems.Add(Me.menu_Fuel_Profiles)
     Me.MenuUtilities.Text = "Utilities"
     '
-    'menuUtil_PlotSpecies
+    'menuUtil_SpeciesList
     '
-    Me.menuUtil_PlotSpecies.Text = "Species List"
+    Me.menuUtil_SpeciesList.Text = "Species List"
     '
     'menu_Calc_Tree_Hght
     '
@@ -432,7 +432,7 @@ Partial Class frmTransIn
     Me.tabHeader.Controls.Add(Me.cboStartDirection)
     Me.tabHeader.Controls.Add(Me.lblCrew)
     Me.tabHeader.Controls.Add(Me.lblInterval)
-    Me.tabHeader.Controls.Add(Me.DateTimePicker1)
+    Me.tabHeader.Controls.Add(Me.dtpDate)
     Me.tabHeader.Controls.Add(Me.lblDate)
     Me.tabHeader.Controls.Add(Me.lblAzimuth)
     Me.tabHeader.Controls.Add(Me.txtDate)
@@ -545,13 +545,13 @@ Partial Class frmTransIn
     Me.lblInterval.Tag = "8"
     Me.lblInterval.Text = "Intvl"
     '
-    'DateTimePicker1
+    'dtpDate
     '
-    Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-    Me.DateTimePicker1.Location = New System.Drawing.Point(215, 2)
-    Me.DateTimePicker1.Name = "DateTimePicker1"
-    Me.DateTimePicker1.Size = New System.Drawing.Size(16, 22)
-    Me.DateTimePicker1.TabIndex = 5
+    Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+    Me.dtpDate.Location = New System.Drawing.Point(215, 2)
+    Me.dtpDate.Name = "dtpDate"
+    Me.dtpDate.Size = New System.Drawing.Size(16, 22)
+    Me.dtpDate.TabIndex = 5
     '
     'lblDate
     '
@@ -1300,7 +1300,7 @@ Partial Class frmTransIn
   Friend WithEvents txtAzimuth As System.Windows.Forms.TextBox
   Friend WithEvents txtCrew As System.Windows.Forms.TextBox
   Friend WithEvents lblAzimuth As System.Windows.Forms.Label
-  Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+  Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
   Friend WithEvents lblDate As System.Windows.Forms.Label
   Friend WithEvents lblInterval As System.Windows.Forms.Label
   Friend WithEvents lblCrew As System.Windows.Forms.Label
@@ -1318,7 +1318,7 @@ Partial Class frmTransIn
   Friend WithEvents lblStartDirection As System.Windows.Forms.Label
   Friend WithEvents cboStartDirection As System.Windows.Forms.ComboBox
   Friend WithEvents cboInterval As System.Windows.Forms.ComboBox
-  Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+  Friend WithEvents mnuTransIn As System.Windows.Forms.MenuItem
   Friend WithEvents mnuSave As System.Windows.Forms.MenuItem
   Friend WithEvents mnuNewPlot As System.Windows.Forms.MenuItem
   Friend WithEvents mnuExit As System.Windows.Forms.MenuItem
@@ -1348,7 +1348,7 @@ Partial Class frmTransIn
   Friend WithEvents lblTransectPoints As System.Windows.Forms.Label
   Friend WithEvents lblIXVAROCopyright As System.Windows.Forms.Label
   Friend WithEvents MenuUtilities As System.Windows.Forms.MenuItem
-  Friend WithEvents menuUtil_PlotSpecies As System.Windows.Forms.MenuItem
+  Friend WithEvents menuUtil_SpeciesList As System.Windows.Forms.MenuItem
   Friend WithEvents cmInsertHere As System.Windows.Forms.MenuItem
   Friend WithEvents cmdEditPlot As System.Windows.Forms.Button
   Friend WithEvents cmdClearRow As System.Windows.Forms.Button

@@ -25,7 +25,7 @@ Public Class frmTransIn
     lblVersion.Text = gsVersion
   End Sub
 
-  Private Sub cmdSave_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+  Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
     ' fSaveData returns a Boolean, and only a failure is reported here. The Save Plot menu item
     ' does the same.
     If Not fSaveData() Then
@@ -73,7 +73,7 @@ Public Class frmTransIn
 
   Private Sub grdTransect_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdTransect.SelectedIndexChanged
     'This is used to load the transect dataregardless of sort order
-    Dim i As ListViewItem
+    Dim itmSelected As ListViewItem
     Dim iSel As ListView.SelectedIndexCollection
 
     iSel = grdTransect.SelectedIndices
@@ -81,7 +81,7 @@ Public Class frmTransIn
     ' The grid selects one row at a time, and that row is the first selected index.
     If iSel.Count > 0 Then
 
-      i = grdTransect.Items(iSel.Item(0))
+      itmSelected = grdTransect.Items(iSel.Item(0))
 
       ' A pending edit is committed before the new row's values overwrite the boxes, otherwise the
       ' edited values would be lost. The caption returns to "+" once validation passes; while it
@@ -97,7 +97,7 @@ Public Class frmTransIn
           End If
         End If
       End If
-      If cmdRowEnter.Text <> "E" Then fLoadDataEntryBoxes(i)
+      If cmdRowEnter.Text <> "E" Then fLoadDataEntryBoxes(itmSelected)
     End If
   End Sub
 
@@ -202,7 +202,7 @@ Public Class frmTransIn
     End If
   End Sub
   Private Sub cmDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmDelete.Click
-    Dim i As ListViewItem
+    Dim itmSelected As ListViewItem
     Dim iSel As ListView.SelectedIndexCollection
 
     iSel = grdTransect.SelectedIndices()
@@ -210,8 +210,8 @@ Public Class frmTransIn
     ' Acts only when exactly one row is selected and the user confirms.
     If iSel.Count = 1 Then
       If MsgBox("Delete Selected Item?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-        i = grdTransect.Items(iSel.Item(0))
-        grdTransect.Items.Remove(i)
+        itmSelected = grdTransect.Items(iSel.Item(0))
+        grdTransect.Items.Remove(itmSelected)
 
       End If
     Else
@@ -280,10 +280,10 @@ Public Class frmTransIn
     fStartPlotEditing()
   End Sub
 
-  Private Sub DateTimePicker1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.Validated
+  Private Sub dtpDate_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.Validated
     ' The narrow picker acts as a drop-down button beside the date box. Its text is copied over
     ' only when focus leaves the picker and validation passes.
-    txtDate.Text = DateTimePicker1.Text
+    txtDate.Text = dtpDate.Text
   End Sub
 
   Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Click
@@ -320,7 +320,7 @@ Public Class frmTransIn
 
   End Sub
 
-  Private Sub menuUtil_PlotSpecies_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuUtil_PlotSpecies.Click
+  Private Sub menuUtil_SpeciesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuUtil_SpeciesList.Click
     frmSpList.Show()
   End Sub
 
