@@ -1265,7 +1265,7 @@ next_iSpecies:
                             Next iArg
                             ' Need to add tag information if tag exists
                             Dim sGrowth As String
-                            sGrowth = (fParseString(sRawString, iArg))
+                            sGrowth = fParseString(sRawString, iArg)
                             ' When any of fields 6, 7 and 8 is not empty, they are joined back
                             ' with commas into Tag, which fSaveCSVData appends to the row again
                             ' on save.
